@@ -1,5 +1,3 @@
-Imports RcvCsv2
-
 ''' <summary>The jobs of the main window, through Form1 as the program starts it.</summary>
 Public Class Form1Tests
     Implements IDisposable

@@ -1,5 +1,3 @@
-Imports RcvCsv2
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>

@@ -1,6 +1,3 @@
-Imports System.IO.Ports
-Imports RcvCsv2
-
 ''' <summary>The settings file (paramClass) and the settings dialog (Dialog1).</summary>
 Public Class SettingsTests
     Implements IDisposable
