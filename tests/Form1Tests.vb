@@ -4,6 +4,9 @@ Public Class Form1Tests
     Private ReadOnly line As New SerialLine
     Private ReadOnly folder As String = IO.Directory.CreateDirectory(line.Port & "-csv").FullName
     Private f As Form1
+    ' Three lines as the instrument sends them (CR LF, and a bare LF), and as the display shows them.
+    Private Const Sent As String = "12,34" & vbCrLf & "テスト,56" & vbCrLf & "7" & vbLf
+    Private Const Shown As String = "12,34" & vbCrLf & "テスト,56" & vbCrLf & "7" & vbCrLf
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If f IsNot Nothing Then f.Dispose()
@@ -13,7 +16,7 @@ Public Class Form1Tests
 
     ''' <summary>Sends three lines and waits until the display shows them.</summary>
     Private Sub ReceiveThree()
-        Send(f, line, "12,34" & vbCrLf & "テスト,56" & vbCrLf & "7" & vbLf)
+        Send(f, line, Sent)
         Pump(Function() f.MsgText.Text = "受信しました")
     End Sub
 
@@ -31,7 +34,7 @@ Public Class Form1Tests
     Sub ReceivesLinesAnswersEachWithAckAndShowsThemAfterTheCountdown()
         f = StartForm(line.Port, folder)
         Assert.Equal("通信ポートを開きました", f.MsgText.Text)
-        Send(f, line, "12,34" & vbCrLf & "テスト,56" & vbCrLf & "7" & vbLf)
+        Send(f, line, Sent)
         Assert.Equal("3", f.TextBoxRcvLine.Text)
         For i = 1 To 3
             Assert.Equal(Form1.ACK, CByte(line.Instrument.ReadByte()))
@@ -41,7 +44,7 @@ Public Class Form1Tests
         Pump(Function() f.MsgText.Text = "受信中…")
         Assert.Equal("", f.ImageText.Text)
         Pump(Function() f.MsgText.Text = "受信しました")
-        Assert.Equal("12,34" & vbCrLf & "テスト,56" & vbCrLf & "7" & vbCrLf, f.ImageText.Text)
+        Assert.Equal(Shown, f.ImageText.Text)
         Assert.Equal(0, line.Instrument.BytesToRead)
     End Sub
 
@@ -94,7 +97,7 @@ Public Class Form1Tests
         Assert.Equal("開く", prompt)
         Dim file = Assert.Single(IO.Directory.GetFiles(folder))
         Assert.Matches("^\d{12}\.csv$", IO.Path.GetFileName(file))
-        Assert.Equal("12,34" & vbCrLf & "テスト,56" & vbCrLf & "7" & vbCrLf, IO.File.ReadAllText(file))
+        Assert.Equal(Shown, IO.File.ReadAllText(file))
         Assert.Equal(folder & "\" & IO.Path.GetFileName(file), f.TextBoxFilename.Text)
         Assert.Equal("CSVファイルを作成しました", f.MsgText.Text)
         Assert.Equal("0", f.TextBoxRcvLine.Text)
