@@ -113,8 +113,7 @@ Public Class Form1
     Public Delegate Sub DispPinStatusDelegate()    'デリゲートの宣言(引数を持たない)
     Private Sub DispPinStatus()
 
-        ' serialInit in Form1_Load calls this before fAlreadyInit is set. The labels keep their
-        ' designer text until the next pin change or data event.
+        ' Form1_Load sets fAlreadyInit before serialInit, so the start shows the lines' state.
         If (Not fAlreadyInit) Then Return
         If (Me.InvokeRequired) Then  '異なったスレッドから呼ばれたかを調べる
             Dim Dlgt As New DispPinStatusDelegate(AddressOf DispPinStatus)      '専用の処理のためのデリゲートを作成し、
@@ -164,13 +163,13 @@ Public Class Form1
             myDialog.ports = IO.Ports.SerialPort.GetPortNames
             If (myDialog.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 paramData = myDialog.workParam
-                ' A failed save only shows the message. The new settings are still used and the
-                ' port is reopened.
+                DispSaveFolder()
+                serialInit()
+                ' A failed save only shows the message, after serialInit has set its own. The new
+                ' settings are still used and the port is reopened.
                 If Not paramData.WriteParameter Then
                     MsgText.Text = paramData.errMessage
                 End If
-                DispSaveFolder()
-                serialInit()
             End If
         End Using
     End Sub
@@ -199,9 +198,12 @@ Public Class Form1
         'セットアップからパラメータの取得
         paramData = New paramClass
         With paramData
-            If (Not .ReadParameter()) Then MsgText.Text = .errMessage
+            Dim fReadParam As Boolean = .ReadParameter()
             ' シリアルポートの設定
+            fAlreadyInit = True
             serialInit()
+            ' serialInit sets MsgText, so a read error is shown after it.
+            If (Not fReadParam) Then MsgText.Text = .errMessage
 
             ' その他初期化
             cntAftRcv = 0
@@ -209,7 +211,6 @@ Public Class Form1
             ' タイマー開始
             Timer1.Interval = 45  'msec 制御用
             Timer1.Start()
-            fAlreadyInit = True
             DispSaveFolder()
         End With
         ' Hidden to match CheckBoxDisp, which starts unchecked.
@@ -465,8 +466,9 @@ Public Class Form1
     ''' データの受信終了
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' While no complete line has been counted, every tick runs ClearRcvData. This resets the
-        ' partial line length and fRcvError and empties ImageText.
+        ' While no complete line has been counted, ClearRcvData runs once the countdown has run
+        ' out, so a partial line is kept while its bytes are still coming. It resets the partial
+        ' line length and fRcvError and empties ImageText.
         If (DispImageLine > 0) Then                   ' バッファに入っているなら
             If (cntAftRcv > 0) Then
                 cntAftRcv -= 1
@@ -486,6 +488,8 @@ Public Class Form1
                     TextBoxFilename.Enabled = False
                 End If
             End If
+        ElseIf (cntAftRcv > 0) Then
+            cntAftRcv -= 1
         Else
             ClearRcvData()
         End If

@@ -34,18 +34,29 @@ Public Class Form1Tests
     Sub ReceivesLinesAnswersEachWithAckAndShowsThemAfterTheCountdown()
         f = StartForm(line.Port, folder)
         Assert.Equal("通信ポートを開きました", f.MsgText.Text)
+        Assert.Equal("CTS:○", f.StatusLabelCts.Text)
+        Assert.Equal("DSR:○", f.StatusLabelDsr.Text)
         Send(f, line, Sent)
         Assert.Equal("3", f.TextBoxRcvLine.Text)
         For i = 1 To 3
             Assert.Equal(Form1.ACK, CByte(line.Instrument.ReadByte()))
         Next
-        Assert.Equal("CTS:○", f.StatusLabelCts.Text)
-        Assert.Equal("DSR:○", f.StatusLabelDsr.Text)
         Pump(Function() f.MsgText.Text = "受信中…")
         Assert.Equal("", f.ImageText.Text)
         Pump(Function() f.MsgText.Text = "受信しました")
         Assert.Equal(Shown, f.ImageText.Text)
         Assert.Equal(0, line.Instrument.BytesToRead)
+    End Sub
+
+    <Fact>
+    Sub AFirstLineThatArrivesInPiecesIsKeptWhole()
+        f = StartForm(line.Port, folder)
+        Send(f, line, "abcdef,")
+        Dim pause = Stopwatch.StartNew()
+        Pump(Function() pause.ElapsedMilliseconds > 300)
+        Send(f, line, "123" & vbCrLf)
+        Pump(Function() f.MsgText.Text = "受信しました")
+        Assert.Equal("abcdef,123" & vbCrLf, f.ImageText.Text)
     End Sub
 
     <Fact>
@@ -133,6 +144,7 @@ Public Class Form1Tests
         Assert.True(f.SerialPort1.IsOpen)
         Assert.Equal("通信ポートを開きました", f.MsgText.Text)
         Assert.Equal("0", f.TextBoxRcvLine.Text)
+        Pump(Function() f.ImageText.Text = "")
         Send(f, line, "def" & vbLf)
         Pump(Function() f.MsgText.Text = "受信しました")
         Assert.Equal("def" & vbCrLf, f.ImageText.Text)
@@ -171,6 +183,29 @@ Public Class Form1Tests
         Assert.Equal(line.Port & ":19200,7,Even,1", f.StatusLabel.Text)
         Assert.True(stored.ReadParameter())
         Assert.Equal(19200, stored.BaudRate)
+    End Sub
+
+    <Fact>
+    Sub SettingsFileErrorsStayShownAfterThePortOpens()
+        IO.File.WriteAllText(SettingsFile, "BaudRate=fast")
+        f = New Form1
+        f.Show()
+        Assert.StartsWith("設定ファイルを読めません：", f.MsgText.Text)
+        IO.File.Delete(SettingsFile)
+        IO.Directory.CreateDirectory(SettingsFile)
+        Try
+            WhenOpen(Function(d) TypeOf d Is Dialog1,
+                     Sub(d)
+                         Dim dlg = DirectCast(d, Dialog1)
+                         dlg.PortNameCombo.Text = line.Port
+                         dlg.OK_Button.PerformClick()
+                     End Sub)
+            f.設定ToolStripMenuItem.PerformClick()
+            Assert.True(f.SerialPort1.IsOpen)
+            Assert.StartsWith("設定ファイルに書き込めません：", f.MsgText.Text)
+        Finally
+            IO.Directory.Delete(SettingsFile)
+        End Try
     End Sub
 
     <Fact>
