@@ -151,10 +151,19 @@ Public Class Dialog1
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        Dim baudRate, interval As Integer
+        ' CInt throws on text that is not a number, so both are converted before anything is
+        ' written: then workParam stays unchanged and the dialog stays open.
+        Try
+            baudRate = CInt(BaudRateCombo.Text)
+            interval = CInt(IntervalTextBox.Text)
+        Catch ex As Exception
+            MessageBox.Show("数値が無効：" & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return
+        End Try
         With workParam
             .PortName = PortNameCombo.Text
-            ' CInt throws on text that is not a number. PortName is already written by then.
-            .BaudRate = CInt(BaudRateCombo.Text)
+            .BaudRate = baudRate
 
             If DataLen7bit.Checked Then
                 .DataBits = 7
@@ -188,8 +197,7 @@ Public Class Dialog1
             .SpaseDisp = SpaceDsp.Checked
             .CodeDisp = CodeDsp.Checked
             .AllCodeDisp = AllCodeDsp.Checked
-            ' Also throws on non-numeric text, after every field above has been written.
-            .Interval = CInt(IntervalTextBox.Text)
+            .Interval = interval
 
             .FolderPath = Me.TextBoxOutputFolder.Text
 

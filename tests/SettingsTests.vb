@@ -63,6 +63,26 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Sub OkWithABaudRateThatIsNotANumberSaysSoAndChangesNothing()
+        Dim p = Changed()
+        Using dlg As New Dialog1 With {.workParam = p, .ports = {}}
+            dlg.Show()
+            dlg.PortNameCombo.Text = "/dev/ttyS9"
+            dlg.BaudRateCombo.Text = "fast"
+            Dim caption As String = Nothing
+            WhenOpen(Function(d) d.GetType().Name = "MessageBoxForm",
+                     Sub(d)
+                         caption = d.Text
+                         d.DialogResult = DialogResult.OK
+                     End Sub)
+            dlg.OK_Button.PerformClick()
+            Assert.Equal(dlg.Text, caption)
+            Assert.True(dlg.Visible)
+        End Using
+        AssertSame(Changed(), p)
+    End Sub
+
+    <Fact>
     Sub DroppingAFolderOrAFileOnTheDialogSetsTheFolder()
         Dim file = IO.Path.GetTempFileName()
         Using dlg As New Dialog1 With {.workParam = New paramClass, .ports = {}}
