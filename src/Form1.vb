@@ -287,8 +287,8 @@ Public Class Form1
     ''' </summary>
     Private Sub SerialPort1_DataReceived(ByVal sender As System.Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
 
-        ' These local names hide the fields of the same name. Each DataReceived event reads at
-        ' most 256 bytes into this local array and discards the rest.
+        ' These local names hide the fields of the same name. Each DataReceived event reads into
+        ' this local array and hands it to RcvFunc whenever 256 bytes have been read, then at the end.
         Const RCV_BUFSIZE As Integer = 256
         Dim bAryRcv(RCV_BUFSIZE) As Byte
         Dim cntRcv As Integer
@@ -296,18 +296,13 @@ Public Class Form1
         cntRcv = 0
         Try
             While (SerialPort1.BytesToRead > 0)                                     '受信バッファにデータがある間繰り返す
-                ' Overflow here and overflow of a single line in RcvFunc give the same message.
-                ' Only the first is reported until fRcvError is reset by serialInit, ClearRcvData
-                ' or a save.
                 If (cntRcv < RCV_BUFSIZE) Then                                      'バッファをオーバーしないなら
                     bAryRcv(cntRcv) = CByte(SerialPort1.ReadByte())                 '１バイト読む
                     cntRcv += 1
                 Else
-                    SerialPort1.ReadByte()                                          '溢れたデータは読み捨てる
-                    If (Not fRcvError) Then
-                        fRcvError = True
-                        DispMessage("受信データ異常 ※<LF>無し")
-                    End If
+                    ' A full array is handed on, and reading goes on from its start.
+                    RcvFunc(bAryRcv, cntRcv)
+                    cntRcv = 0
                 End If
             End While
         Catch ex As Exception

@@ -70,7 +70,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Sub ALineLongerThanTheBufferIsReported()
+    Sub OnlyALineLongerThanTheBufferIsReported()
         f = StartForm(line.Port, folder)
         ' Two reads, each within the 256 bytes that one DataReceived takes, make one line of 300.
         Send(f, line, New String("1"c, 200))
@@ -78,10 +78,11 @@ Public Class Form1Tests
         Send(f, line, New String("2"c, 100))
         Assert.Equal("受信データ異常 ※<LF>無し", f.MsgText.Text)
         Assert.Equal("0", f.TextBoxRcvLine.Text)
-        ' More than 256 bytes waiting at one DataReceived are reported the same way.
+        ' Ten lines, 300 bytes, waiting at one DataReceived are all taken.
         f.再接続ToolStripMenuItem.PerformClick()
-        Send(f, line, New String("3"c, 300) & vbLf)
-        Assert.Equal("受信データ異常 ※<LF>無し", f.MsgText.Text)
+        Send(f, line, String.Concat(Enumerable.Repeat("1234567890,1234567890,123456" & vbCrLf, 10)))
+        Assert.Equal("通信ポートを開きました", f.MsgText.Text)
+        Assert.Equal("10", f.TextBoxRcvLine.Text)
     End Sub
 
     <Fact>
