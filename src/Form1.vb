@@ -79,11 +79,11 @@ Public Class Form1
     Public Delegate Sub DispMessageDelegate(ByVal s As String)                  'デリゲートの宣言(引数をもつサブルーチン)
     Private Sub DispMessage(ByVal s As String)
         ' DataReceived runs on a thread other than the UI thread. Controls may be touched only on
-        ' the UI thread, so the call is re-run there through Invoke, which waits until it has
-        ' finished.
+        ' the UI thread, so the call is queued there through BeginInvoke, which does not wait: the
+        ' UI thread may itself be waiting in SerialPort1.Close for the handler to end.
         If (Me.InvokeRequired) Then  '異なったスレッドから呼ばれたかを調べる
             Dim Dlgt As New DispMessageDelegate(AddressOf DispMessage)          '専用の処理のためのデリゲートを作成し、
-            Me.Invoke(Dlgt, New Object() {s})                                   '自分自身がもつイベントハンドラを呼ぶ
+            Me.BeginInvoke(Dlgt, New Object() {s})                              '自分自身がもつイベントハンドラを呼ぶ
         Else
             MsgText.Text = s                                                       'メッセージボックスへの表示
         End If
@@ -97,7 +97,7 @@ Public Class Form1
     Private Sub DispImage(ByVal s As String)
         If (Me.InvokeRequired) Then  '異なったスレッドから呼ばれたかを調べる
             Dim Dlgt As New DispImageDelegate(AddressOf DispImage)              '専用の処理のためのデリゲートを作成し、
-            Me.Invoke(Dlgt, New Object() {s})                                   '自分自身がもつイベントハンドラを呼ぶ
+            Me.BeginInvoke(Dlgt, New Object() {s})                              '自分自身がもつイベントハンドラを呼ぶ
         Else
             ImageText.Text = s
             ' Moving the caret to the end keeps the latest lines in view.
@@ -117,7 +117,7 @@ Public Class Form1
         If (Not fAlreadyInit) Then Return
         If (Me.InvokeRequired) Then  '異なったスレッドから呼ばれたかを調べる
             Dim Dlgt As New DispPinStatusDelegate(AddressOf DispPinStatus)      '専用の処理のためのデリゲートを作成し、
-            Me.Invoke(Dlgt)                                                     '自分自身がもつイベントハンドラを呼ぶ
+            Me.BeginInvoke(Dlgt)                                                '自分自身がもつイベントハンドラを呼ぶ
         Else
             If (SerialPort1.IsOpen()) Then
                 If (SerialPort1.CtsHolding) Then
@@ -142,7 +142,7 @@ Public Class Form1
     Private Sub DispRcvLine(ByVal s As String)
         If (Me.InvokeRequired) Then  '異なったスレッドから呼ばれたかを調べる
             Dim Dlgt As New DispRcvLineDelegate(AddressOf DispRcvLine)          '専用の処理のためのデリゲートを作成し、
-            Me.Invoke(Dlgt, New Object() {s})                                   '自分自身がもつイベントハンドラを呼ぶ
+            Me.BeginInvoke(Dlgt, New Object() {s})                              '自分自身がもつイベントハンドラを呼ぶ
         Else
             TextBoxRcvLine.Text = s                                      'メッセージボックスへの表示
         End If

@@ -60,6 +60,16 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Sub TheReceiveHandlerDoesNotWaitForTheWindow()
+        f = StartForm(line.Port, folder)
+        line.Instrument.Write("12,34" & vbLf)
+        Pump(Function() f.SerialPort1.BytesToRead = 6)
+        ' The window's thread waits here without running its messages, as in SerialPort.Close.
+        Assert.True(Task.Run(Sub() Launcher.Launcher.RaiseDataReceived(f.SerialPort1)).Wait(3000))
+        Pump(Function() f.TextBoxRcvLine.Text = "1")
+    End Sub
+
+    <Fact>
     Sub DisplayCheckBoxShowsAndHidesTheLines()
         f = StartForm(line.Port, folder)
         Assert.False(f.ImageText.Visible)
