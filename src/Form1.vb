@@ -236,16 +236,17 @@ Public Class Form1
         bAryRcvLen = 0
         fRcvError = False
         With paramData
-            SerialPort1.PortName = .PortName                                 'ポート
-            SerialPort1.BaudRate = .BaudRate                                 'ボーレート
-            SerialPort1.DataBits = .DataBits                                 'データビット
-            SerialPort1.Parity = .Parity                                     'パリティ
-            SerialPort1.StopBits = .StopBits                                 'ストップビット
-            SerialPort1.Handshake = .Handshake                               'フロー
-            SerialPort1.DtrEnable = .DtrEnable                               'DTR制御
-            SerialPort1.RtsEnable = .RtsEnable                               'RTS制御
             MsgText.Text = "通信ポートを開きます"
+            ' The setters below throw on an empty port name or a baud rate under 1.
             Try
+                SerialPort1.PortName = .PortName                                 'ポート
+                SerialPort1.BaudRate = .BaudRate                                 'ボーレート
+                SerialPort1.DataBits = .DataBits                                 'データビット
+                SerialPort1.Parity = .Parity                                     'パリティ
+                SerialPort1.StopBits = .StopBits                                 'ストップビット
+                SerialPort1.Handshake = .Handshake                               'フロー
+                SerialPort1.DtrEnable = .DtrEnable                               'DTR制御
+                SerialPort1.RtsEnable = .RtsEnable                               'RTS制御
                 SerialPort1.Open()
                 MsgText.Text = "通信ポートを開きました"
             Catch ex1 As System.InvalidOperationException

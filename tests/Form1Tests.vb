@@ -28,6 +28,9 @@ Public Class Form1Tests
         Assert.Equal("COM1:9600,8,None,2", f.StatusLabel.Text)
         Assert.Equal("保存先:""" & Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & """", f.TextBoxFilename.Text)
         Assert.StartsWith("ポートが無効あるいは設定に失敗：", f.MsgText.Text)
+        f.Dispose()
+        f = StartForm("", folder)
+        Assert.StartsWith("ポート名が？", f.MsgText.Text)
     End Sub
 
     <Fact>
