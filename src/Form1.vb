@@ -417,12 +417,18 @@ Public Class Form1
             ' The name has second resolution. Two saves in the same second use the same file, and
             ' since the writer appends, the second save is added to the first.
             strCsvFile = paramData.FolderPath & "\" & tmnow.ToString("yyMMddHHmmss") & ".csv"       '日付をつけてファイル保存！
-            ' Encoding.Default is the system ANSI code page.
-            Dim sw As New StreamWriter(strCsvFile, True, System.Text.Encoding.Default)              'StreamWriterを作成する
-            ' This saves ImageText, not DispImageBuf. ImageText gets the buffer only when the
-            ' timer countdown ends, and it keeps that text while hidden.
-            sw.Write(ImageText.Text)                                    'ファイルに書き込む
-            sw.Close()                                                  '閉じる
+            ' A folder that cannot be written to shows why, and the lines are kept.
+            Try
+                ' Encoding.Default is the system ANSI code page.
+                Dim sw As New StreamWriter(strCsvFile, True, System.Text.Encoding.Default)          'StreamWriterを作成する
+                ' This saves ImageText, not DispImageBuf. ImageText gets the buffer only when the
+                ' timer countdown ends, and it keeps that text while hidden.
+                sw.Write(ImageText.Text)                                'ファイルに書き込む
+                sw.Close()                                              '閉じる
+            Catch ex As Exception
+                MsgText.Text = "CSVファイルを作成できません：" & ex.Message
+                Return
+            End Try
             TextBoxFilename.BackColor = SystemColors.Control
             TextBoxFilename.Text = strCsvFile                               'メッセージ欄
             TextBoxFilename.Enabled = True

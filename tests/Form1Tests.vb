@@ -130,7 +130,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Sub SaveToAMissingFolderSaysSoAndWritesNothing()
+    Sub SaveToAMissingOrUnwritableFolderSaysSoAndKeepsTheLines()
         f = StartForm(line.Port, folder & "/gone")
         Assert.Equal(Drawing.Color.LightPink, f.TextBoxFilename.BackColor)
         ReceiveThree()
@@ -139,6 +139,12 @@ Public Class Form1Tests
         Assert.Equal("保存先:×""" & folder & "/gone""", f.TextBoxFilename.Text)
         Assert.Empty(IO.Directory.GetFileSystemEntries(folder))
         Assert.Equal("3", f.TextBoxRcvLine.Text)
+        f.Dispose()
+        f = StartForm(line.Port, "/proc")
+        ReceiveThree()
+        f.ButtonWrite.PerformClick()
+        Assert.StartsWith("CSVファイルを作成できません：", f.MsgText.Text)
+        Assert.Equal(Shown, f.ImageText.Text)
     End Sub
 
     <Fact>
