@@ -288,21 +288,20 @@ Public Class Form1
     ''' </summary>
     Private Sub SerialPort1_DataReceived(ByVal sender As System.Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
 
-        ' These local names hide the fields of the same name. Each DataReceived event reads into
-        ' this local array and hands it to RcvFunc whenever 256 bytes have been read, then at the end.
-        Const RCV_BUFSIZE As Integer = 256
-        Dim bAryRcv(RCV_BUFSIZE) As Byte
+        ' Each DataReceived event reads into this local array and hands it to RcvFunc whenever
+        ' RCV_BUFSIZE bytes have been read, then at the end.
+        Dim bAryRead(RCV_BUFSIZE) As Byte
         Dim cntRcv As Integer
 
         cntRcv = 0
         Try
             While (SerialPort1.BytesToRead > 0)                                     '受信バッファにデータがある間繰り返す
                 If (cntRcv < RCV_BUFSIZE) Then                                      'バッファをオーバーしないなら
-                    bAryRcv(cntRcv) = CByte(SerialPort1.ReadByte())                 '１バイト読む
+                    bAryRead(cntRcv) = CByte(SerialPort1.ReadByte())                '１バイト読む
                     cntRcv += 1
                 Else
                     ' A full array is handed on, and reading goes on from its start.
-                    RcvFunc(bAryRcv, cntRcv)
+                    RcvFunc(bAryRead, cntRcv)
                     cntRcv = 0
                 End If
             End While
@@ -311,7 +310,7 @@ Public Class Form1
         End Try
         ' This runs even after a read exception, with the bytes read so far. When cntRcv is 0
         ' nothing happens.
-        RcvFunc(bAryRcv, cntRcv)
+        RcvFunc(bAryRead, cntRcv)
         DispPinStatus()
     End Sub
 
