@@ -1,6 +1,5 @@
 Option Strict On
 
-Imports System.Reflection
 Imports System.IO
 
 Public Class Form1
@@ -323,9 +322,7 @@ Public Class Form1
         Dim s As String
         Dim i As Integer
         Dim c As Byte
-        Dim str As String
 
-        i = 0
         For i = 0 To byteLen - 1
             c = byteRcv(i)
             Select Case c
@@ -340,8 +337,7 @@ Public Class Form1
                     DispImageBuf &= s & vbCrLf
                     DispImageLine += 1
                     bAryRcvLen = 0
-                    str = CStr(DispImageLine)
-                    DispRcvLine(str)                               '受信ラインの処理
+                    DispRcvLine(CStr(DispImageLine))               '受信ラインの処理
                     If CheckBoxACK.Checked Then                         ' ACKレスポンス
                         ' CheckBoxACK is hidden but checked in the designer, so by default one ACK
                         ' byte is sent after every line.
@@ -455,8 +451,6 @@ Public Class Form1
     End Sub
 
     Private Sub MakeFilePath()
-        Dim assem As Assembly = Assembly.GetExecutingAssembly
-
         strBasePath = paramData.FolderPath()
 
         strCsvFile = ""
